@@ -1,0 +1,211 @@
+Imports System.Drawing.Printing
+''' <summary>
+''' Builds the on-screen preview and the printed letter from the controls of Form1's default
+''' instance, so that form must be loaded and filled before this one opens.
+''' </summary>
+Public Class Form3
+    ''' <summary>
+    ''' Runs once when the form loads, so later edits in Form1 do not reach this preview text.
+    ''' </summary>
+    Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        'Gestione Testata Stampa
+        RichTextBox1.Text = "Facsimile Preventivo"
+        RichTextBox1.Text &= vbCr & vbCr & vbCr & vbCr & vbCr & "Intermediario Assicurativo" &
+                         vbCr & "XXXX" &
+                         vbCr & "Via XXXXXX n.7" &
+                         vbCr & "84100 - Salerno" &
+                         vbCr & "P.IVA: XXXXXXXXX"
+
+        ' Each TextLength is read before the next block is appended, so each value is the offset
+        ' where the following block begins.
+        Dim int_text1 As Integer = RichTextBox1.TextLength
+        RichTextBox1.Text &= vbCr & vbCr & vbCr & "Preventivo"
+        Dim int_text2 As Integer = RichTextBox1.TextLength
+        RichTextBox1.Text &= vbCr & vbCr & vbCr & "Egr. Signor " & Form1.TextBox1.Text & " " & Form1.TextBox2.Text & " , con codice fiscale " & Form1.TextBox3.Text
+        Dim int_text3 As Integer = RichTextBox1.TextLength
+
+        RichTextBox1.Text &= vbCr & vbCr & vbCr & "--------------------------------------------------------------"
+        Dim int_text4 As Integer = RichTextBox1.TextLength
+
+        Dim risparmia As Integer = "Facsimile Preventivo".Length
+        RichTextBox1.SelectionStart = 0
+        RichTextBox1.SelectionLength = risparmia
+        RichTextBox1.SelectionFont = New Font("Arial", 16, FontStyle.Bold)
+        RichTextBox1.SelectionAlignment = HorizontalAlignment.Center
+        ' Moves past the line break after the title. The title is 20 characters, so the next
+        ' block's formatting starts at offset 21.
+        risparmia += 1
+
+        ' Each block is formatted from its start onward, and later steps overwrite earlier ones on
+        ' shared text, so these steps must keep this order.
+        RichTextBox1.SelectionStart = risparmia
+        RichTextBox1.SelectionLength = int_text1
+        RichTextBox1.SelectionFont = New Font("Arial", 11, FontStyle.Regular)
+        RichTextBox1.SelectionAlignment = HorizontalAlignment.Left
+        int_text1 += 1
+
+        RichTextBox1.SelectionStart = int_text1
+        RichTextBox1.SelectionLength = int_text2
+        RichTextBox1.SelectionFont = New Font("Arial", 14, FontStyle.Bold)
+        RichTextBox1.SelectionAlignment = HorizontalAlignment.Left
+        int_text2 += 1
+
+        RichTextBox1.SelectionStart = int_text2
+        RichTextBox1.SelectionLength = int_text3
+        RichTextBox1.SelectionFont = New Font("Arial", 10, FontStyle.Bold)
+        RichTextBox1.SelectionAlignment = HorizontalAlignment.Left
+        int_text3 += 1
+
+        RichTextBox1.SelectionStart = int_text3
+        RichTextBox1.SelectionLength = int_text4
+        RichTextBox1.SelectionFont = New Font("Symbol", 10, FontStyle.Bold)
+        RichTextBox1.SelectionAlignment = HorizontalAlignment.Center
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        ' The preview dialog raises PrintPage to draw the letter, and printing starts from its
+        ' toolbar.
+        Me.PrintPreviewDialog1.Document = PrintDocument1
+        Me.PrintPreviewDialog1.ShowDialog()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Me.PrintPreviewDialog1.Document = PrintDocument1
+        Me.PrintPreviewDialog1.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' The letter is a single page because HasMorePages is never set.
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        PrintDocument1.DocumentName = "Insurance Quote"
+        Dim font_textCondName As New Font("Arial", 16, FontStyle.Bold)
+        Dim font_textHead1 As New Font("Arial", 12, FontStyle.Bold)
+        Dim font_textHead2 As New Font("Arial", 12, FontStyle.Regular)
+        Dim font_textHeadCont1 As New Font("Arial", 14, FontStyle.Bold)
+        Dim font_textCont1 As New Font("Arial", 11, FontStyle.Regular)
+        Dim font_textCont1Head As New Font("Arial", 11, FontStyle.Bold)
+
+        Dim str_privatedetails As String : Dim str_carplatenum As String : Dim str_carmotobontype As String
+        Dim str_annotation1 As String : Dim str_annotation2 As String
+        Dim str_annotation21 As String : Dim str_annotation22 As String
+
+        Dim str_variable10 As String : Dim str_variable11 As String : Dim str_variable12 As String
+
+        'Cliente Entity
+        Select Case Form1.TextBox4.Text
+            Case "M"
+                str_privatedetails = "Signor "
+            Case "F"
+                str_privatedetails = "Signora "
+        End Select
+        'Tipologia Veicolo
+        Select Case Form1.TextBox5.Text
+            Case "Automobile"
+                str_carplatenum = "sulla sua automobile "
+                str_carmotobontype = "targata "
+            Case "Moto"
+                str_carplatenum = "sulla sua moto "
+                str_carmotobontype = "targata "
+            Case "Camper"
+                str_carplatenum = "sul suo camper "
+                str_carmotobontype = "targato "
+            Case "Camion"
+                str_carplatenum = "sul suo camion "
+                str_carmotobontype = "targato "
+            Case "Veicolo Speciale"
+                str_carplatenum = "sul suo veicolo speciale "
+                str_carmotobontype = "targato "
+        End Select
+
+        ' A RowCount of 2 means one insurer row, which gets the singular title. A RowCount of 3
+        ' means two insurers, which gets the plural title.
+        If Form1.DataGridView3.RowCount <= 2 Then
+            str_annotation1 = "Preventivo di Assicurazione"
+        Else
+            If Form1.DataGridView3.RowCount > 2 Then
+                str_annotation1 = "Preventivi di Assicurazione"
+            End If
+        End If
+
+        str_annotation2 = str_privatedetails & Form1.TextBox1.Text & " " & Form1.TextBox2.Text & ", con codice fiscale " & Form1.MaskedTextBox2.Text & ", abbiamo provveduto a formulare"
+        str_annotation21 = "dei preventivi " & str_carplatenum & str_carmotobontype & Form1.TextBox3.Text & ", in base alle garanzie da lei richieste, di seguito"
+        str_annotation22 = "riportate:"
+
+        ' Printer coordinates default to hundredths of an inch, so x 300 is 3 inches from the
+        ' page's left edge.
+        e.Graphics.DrawString("Facsimile Preventivo", font_textCondName, Brushes.Black, 300, 100)
+
+
+        e.Graphics.DrawString("Intermediario Assicurativo", font_textHead1, Brushes.Black, 50, 170)
+        e.Graphics.DrawString("XXXX DDDDD", font_textHead2, Brushes.Black, 50, 200)
+        e.Graphics.DrawString("Via XXXXXX n.7", font_textHead2, Brushes.Black, 50, 230)
+        e.Graphics.DrawString("84100 - Salerno (SA)", font_textHead2, Brushes.Black, 50, 260)
+        e.Graphics.DrawString("P.IVA: XXXXXXXXX", font_textHead2, Brushes.Black, 50, 290)
+
+        e.Graphics.DrawString(str_annotation1, font_textHeadCont1, Brushes.Black, 50, 350)
+        e.Graphics.DrawString(str_annotation2, font_textCont1, Brushes.Black, 50, 410)
+        e.Graphics.DrawString(str_annotation21, font_textCont1, Brushes.Black, 50, 430)
+        e.Graphics.DrawString(str_annotation22, font_textCont1, Brushes.Black, 50, 450)
+
+        ' Starts 20 units below the last intro line at 450, keeping the same line spacing.
+        Dim y_position As Integer = 470
+        Dim count_dg As Integer = 0
+        ' The last grid row is never printed. This matches 245, which treats a RowCount of 1 as no
+        ' insurers.
+        While count_dg < Form1.DataGridView2.RowCount - 1
+            str_variable10 = Form1.DataGridView2.Rows(count_dg).Cells(0).Value
+            str_variable11 = Form1.DataGridView2.Rows(count_dg).Cells(1).Value
+            str_variable12 = Form1.DataGridView2.Rows(count_dg).Cells(2).Value
+
+            e.Graphics.DrawString("Tipo Garanzia:", font_textCont1Head, Brushes.Black, 50, y_position)
+            e.Graphics.DrawString(str_variable10, font_textCont1, Brushes.Black, 50 + 115, y_position)
+            e.Graphics.DrawString("Massimale:", font_textCont1Head, Brushes.Black, 50, y_position + 20)
+            e.Graphics.DrawString(str_variable11, font_textCont1, Brushes.Black, 50 + 85, y_position + 20)
+            e.Graphics.DrawString("Franchigia:", font_textCont1Head, Brushes.Black, 50, y_position + 40)
+            e.Graphics.DrawString(str_variable12, font_textCont1, Brushes.Black, 50 + 85, y_position + 40)
+            ' Each coverage uses three 20-unit lines plus a 10-unit gap. For example, two
+            ' coverages move y from 470 to 610.
+            y_position += 70
+            count_dg += 1
+        End While
+
+
+        ' Picks one of three messages by insurer count: none, exactly one, or several.
+        If Form1.DataGridView3.RowCount <= 1 Then
+            str_annotation22 = "Purtroppo, nessuna Compagnia di Assicurazione consente un contratto siffatto!"
+            e.Graphics.DrawString(str_annotation22, font_textHead1, Brushes.Black, 50, y_position + 20)
+        ElseIf Form1.DataGridView3.RowCount = 2 Then
+            str_annotation22 = "Solo una Compagnia di Assicurazione consente un contratto siffatto, fornendo"
+            y_position += 20
+            e.Graphics.DrawString(str_annotation22, font_textHead1, Brushes.Black, 50, y_position)
+            str_annotation22 = "il seguente preventivo:"
+            e.Graphics.DrawString(str_annotation22, font_textHead1, Brushes.Black, 50, y_position + 20)
+        ElseIf Form1.DataGridView3.RowCount > 2 Then
+            str_annotation22 = "Le Compagnie di Assicurazione che consentono un siffatto contratto, forniscono"
+            y_position += 20
+            e.Graphics.DrawString(str_annotation22, font_textHead1, Brushes.Black, 50, y_position)
+            str_annotation22 = "i seguenti preventivi:"
+            e.Graphics.DrawString(str_annotation22, font_textHead1, Brushes.Black, 50, y_position + 20)
+        End If
+
+        count_dg = 0
+        ' Skips past the message lines drawn above before the insurer list starts.
+        y_position += 60
+
+        While count_dg < Form1.DataGridView3.RowCount - 1
+            str_variable10 = Form1.DataGridView3.Rows(count_dg).Cells(0).Value
+            str_variable11 = Form1.DataGridView3.Rows(count_dg).Cells(1).Value
+
+            e.Graphics.DrawString("Compagnia:", font_textCont1Head, Brushes.Black, 50, y_position)
+            e.Graphics.DrawString(str_variable10, font_textCont1, Brushes.Black, 50 + 90, y_position)
+            e.Graphics.DrawString("Premio:", font_textCont1Head, Brushes.Black, 50, y_position + 20)
+            e.Graphics.DrawString(str_variable11, font_textCont1, Brushes.Black, 50 + 60, y_position + 20)
+            ' Each insurer uses two 20-unit lines plus a 10-unit gap.
+            y_position += 50
+            count_dg += 1
+        End While
+    End Sub
+
+End Class
