@@ -61,9 +61,38 @@ Public Class Form2
         End If
     End Sub
 
+    ''' <summary>
+    ''' Hides the rows that do not match the chosen field and value. No row is removed, because
+    ''' the double-click handler keys its sample coverages on the row positions.
+    ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' 48 is the exclamation icon; searching is not enabled yet.
-        MsgBox("Comando non abilitato", 48, "Insurance Quote")
+        ' A date bound left empty or not a whole date is open.
+        Dim Dal As Date
+        Dim Al As Date
+        If Not Date.TryParseExact(MaskedTextBox1.Text, "dd/MM/yyyy", Nothing, Globalization.DateTimeStyles.None, Dal) Then
+            Dal = Date.MinValue
+        End If
+        If Not Date.TryParseExact(MaskedTextBox2.Text, "dd/MM/yyyy", Nothing, Globalization.DateTimeStyles.None, Al) Then
+            Al = Date.MaxValue
+        End If
+
+        For Each Riga As DataGridViewRow In DataGridView1.Rows
+            If ComboBox1.SelectedIndex = 2 Then
+                Riga.Visible = ComboBox2.Text = "" Or Riga.Cells(3).Value = ComboBox2.Text
+            ElseIf ComboBox1.SelectedIndex = 4 Then
+                Dim Scadenza As Date = Date.ParseExact(Riga.Cells(6).Value, "dd/MM/yyyy", Nothing)
+                Riga.Visible = Scadenza >= Dal And Scadenza <= Al
+            Else
+                ' Surname (also with no selection), name or plate: the column begins with the text.
+                Dim Colonna As Integer = 0
+                If ComboBox1.SelectedIndex = 1 Then
+                    Colonna = 1
+                ElseIf ComboBox1.SelectedIndex = 3 Then
+                    Colonna = 4
+                End If
+                Riga.Visible = Riga.Cells(Colonna).Value.StartsWith(TextBox1.Text, StringComparison.CurrentCultureIgnoreCase)
+            End If
+        Next
     End Sub
     Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DataGridView1.Rows.Clear()

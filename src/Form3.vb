@@ -11,21 +11,21 @@ Public Class Form3
 
         'Gestione Testata Stampa
         RichTextBox1.Text = "Facsimile Preventivo"
-        RichTextBox1.Text &= vbCr & vbCr & vbCr & vbCr & vbCr & "Intermediario Assicurativo" &
-                         vbCr & "XXXX" &
-                         vbCr & "Via XXXXXX n.7" &
-                         vbCr & "84100 - Salerno" &
-                         vbCr & "P.IVA: XXXXXXXXX"
+        RichTextBox1.Text &= vbLf & vbLf & vbLf & vbLf & vbLf & "Intermediario Assicurativo" &
+                         vbLf & "XXXX" &
+                         vbLf & "Via XXXXXX n.7" &
+                         vbLf & "84100 - Salerno" &
+                         vbLf & "P.IVA: XXXXXXXXX"
 
         ' Each TextLength is read before the next block is appended, so each value is the offset
         ' where the following block begins.
         Dim int_text1 As Integer = RichTextBox1.TextLength
-        RichTextBox1.Text &= vbCr & vbCr & vbCr & "Preventivo"
+        RichTextBox1.Text &= vbLf & vbLf & vbLf & "Preventivo"
         Dim int_text2 As Integer = RichTextBox1.TextLength
-        RichTextBox1.Text &= vbCr & vbCr & vbCr & "Egr. Signor " & Form1.TextBox1.Text & " " & Form1.TextBox2.Text & " , con codice fiscale " & Form1.TextBox3.Text
+        RichTextBox1.Text &= vbLf & vbLf & vbLf & "Egr. Signor " & Form1.TextBox1.Text & " " & Form1.TextBox2.Text & " , con codice fiscale " & Form1.MaskedTextBox2.Text
         Dim int_text3 As Integer = RichTextBox1.TextLength
 
-        RichTextBox1.Text &= vbCr & vbCr & vbCr & "--------------------------------------------------------------"
+        RichTextBox1.Text &= vbLf & vbLf & vbLf & "--------------------------------------------------------------"
         Dim int_text4 As Integer = RichTextBox1.TextLength
 
         Dim risparmia As Integer = "Facsimile Preventivo".Length
@@ -61,6 +61,18 @@ Public Class Form3
         RichTextBox1.SelectionLength = int_text4
         RichTextBox1.SelectionFont = New Font("Symbol", 10, FontStyle.Bold)
         RichTextBox1.SelectionAlignment = HorizontalAlignment.Center
+
+        ' Mono's preview dialog, whose toolbar is a ToolBar where .NET's is a ToolStrip, only
+        ' logs a click on its print button (Tag 0), and leaves the document on its preview
+        ' controller; so the letter is sent to the printer from here.
+        For Each Barra As ToolBar In PrintPreviewDialog1.Controls.OfType(Of ToolBar)()
+            AddHandler Barra.ButtonClick, Sub(s, a)
+                                              If Equals(a.Button.Tag, 0) Then
+                                                  PrintDocument1.PrintController = New MonoPrintController
+                                                  PrintDocument1.Print()
+                                              End If
+                                          End Sub
+        Next
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -208,4 +220,16 @@ Public Class Form3
         End While
     End Sub
 
+    ''' <summary>
+    ''' Under Mono a printer's page takes the Display unit as a point (1/72 inch), not as the
+    ''' hundredth of an inch that PrintPage draws in, so each page is scaled back by 72/100.
+    ''' </summary>
+    Private Class MonoPrintController
+        Inherits StandardPrintController
+
+        Public Overrides Function OnStartPage(document As PrintDocument, e As PrintPageEventArgs) As Graphics
+            OnStartPage = MyBase.OnStartPage(document, e)
+            OnStartPage.ScaleTransform(0.72F, 0.72F)
+        End Function
+    End Class
 End Class
