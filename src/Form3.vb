@@ -218,6 +218,9 @@ Public Class Form3
             y_position += 50
             count_dg += 1
         End While
+
+        font_textCondName.Dispose() : font_textHead1.Dispose() : font_textHead2.Dispose()
+        font_textHeadCont1.Dispose() : font_textCont1.Dispose() : font_textCont1Head.Dispose()
     End Sub
 
     ''' <summary>
