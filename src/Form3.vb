@@ -28,18 +28,18 @@ Public Class Form3
         RichTextBox1.Text &= vbLf & vbLf & vbLf & "--------------------------------------------------------------"
         Dim int_text4 As Integer = RichTextBox1.TextLength
 
-        Dim risparmia As Integer = "Facsimile Preventivo".Length
+        Dim int_text0 As Integer = "Facsimile Preventivo".Length
         RichTextBox1.SelectionStart = 0
-        RichTextBox1.SelectionLength = risparmia
+        RichTextBox1.SelectionLength = int_text0
         RichTextBox1.SelectionFont = New Font("Arial", 16, FontStyle.Bold)
         RichTextBox1.SelectionAlignment = HorizontalAlignment.Center
         ' Moves past the line break after the title. The title is 20 characters, so the next
         ' block's formatting starts at offset 21.
-        risparmia += 1
+        int_text0 += 1
 
         ' Each block is formatted from its start onward, and later steps overwrite earlier ones on
         ' shared text, so these steps must keep this order.
-        RichTextBox1.SelectionStart = risparmia
+        RichTextBox1.SelectionStart = int_text0
         RichTextBox1.SelectionLength = int_text1
         RichTextBox1.SelectionFont = New Font("Arial", 11, FontStyle.Regular)
         RichTextBox1.SelectionAlignment = HorizontalAlignment.Left
@@ -92,43 +92,43 @@ Public Class Form3
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         PrintDocument1.DocumentName = "Insurance Quote"
-        Dim font_textCondName As New Font("Arial", 16, FontStyle.Bold)
+        Dim font_textTitle As New Font("Arial", 16, FontStyle.Bold)
         Dim font_textHead1 As New Font("Arial", 12, FontStyle.Bold)
         Dim font_textHead2 As New Font("Arial", 12, FontStyle.Regular)
         Dim font_textHeadCont1 As New Font("Arial", 14, FontStyle.Bold)
         Dim font_textCont1 As New Font("Arial", 11, FontStyle.Regular)
         Dim font_textCont1Head As New Font("Arial", 11, FontStyle.Bold)
 
-        Dim str_privatedetails As String : Dim str_carplatenum As String : Dim str_carmotobontype As String
+        Dim str_salutation As String : Dim str_vehicle As String : Dim str_plated As String
         Dim str_annotation1 As String : Dim str_annotation2 As String
         Dim str_annotation21 As String : Dim str_annotation22 As String
 
-        Dim str_variable10 As String : Dim str_variable11 As String : Dim str_variable12 As String
+        Dim str_cell0 As String : Dim str_cell1 As String : Dim str_cell2 As String
 
         'Cliente Entity
         Select Case Form1.TextBox4.Text
             Case "M"
-                str_privatedetails = "Signor "
+                str_salutation = "Signor "
             Case "F"
-                str_privatedetails = "Signora "
+                str_salutation = "Signora "
         End Select
         'Tipologia Veicolo
         Select Case Form1.TextBox5.Text
             Case "Automobile"
-                str_carplatenum = "sulla sua automobile "
-                str_carmotobontype = "targata "
+                str_vehicle = "sulla sua automobile "
+                str_plated = "targata "
             Case "Moto"
-                str_carplatenum = "sulla sua moto "
-                str_carmotobontype = "targata "
+                str_vehicle = "sulla sua moto "
+                str_plated = "targata "
             Case "Camper"
-                str_carplatenum = "sul suo camper "
-                str_carmotobontype = "targato "
+                str_vehicle = "sul suo camper "
+                str_plated = "targato "
             Case "Camion"
-                str_carplatenum = "sul suo camion "
-                str_carmotobontype = "targato "
+                str_vehicle = "sul suo camion "
+                str_plated = "targato "
             Case "Veicolo Speciale"
-                str_carplatenum = "sul suo veicolo speciale "
-                str_carmotobontype = "targato "
+                str_vehicle = "sul suo veicolo speciale "
+                str_plated = "targato "
         End Select
 
         ' A RowCount of 2 means one insurer row, which gets the singular title. A RowCount of 3
@@ -141,13 +141,13 @@ Public Class Form3
             End If
         End If
 
-        str_annotation2 = str_privatedetails & Form1.TextBox1.Text & " " & Form1.TextBox2.Text & ", con codice fiscale " & Form1.MaskedTextBox2.Text & ", abbiamo provveduto a formulare"
-        str_annotation21 = "dei preventivi " & str_carplatenum & str_carmotobontype & Form1.TextBox3.Text & ", in base alle garanzie da lei richieste, di seguito"
+        str_annotation2 = str_salutation & Form1.TextBox1.Text & " " & Form1.TextBox2.Text & ", con codice fiscale " & Form1.MaskedTextBox2.Text & ", abbiamo provveduto a formulare"
+        str_annotation21 = "dei preventivi " & str_vehicle & str_plated & Form1.TextBox3.Text & ", in base alle garanzie da lei richieste, di seguito"
         str_annotation22 = "riportate:"
 
         ' Printer coordinates default to hundredths of an inch, so x 300 is 3 inches from the
         ' page's left edge.
-        e.Graphics.DrawString("Facsimile Preventivo", font_textCondName, Brushes.Black, 300, 100)
+        e.Graphics.DrawString("Facsimile Preventivo", font_textTitle, Brushes.Black, 300, 100)
 
 
         e.Graphics.DrawString("Intermediario Assicurativo", font_textHead1, Brushes.Black, 50, 170)
@@ -167,16 +167,16 @@ Public Class Form3
         ' The last grid row is never printed. This matches 245, which treats a RowCount of 1 as no
         ' insurers.
         While count_dg < Form1.DataGridView2.RowCount - 1
-            str_variable10 = Form1.DataGridView2.Rows(count_dg).Cells(0).Value
-            str_variable11 = Form1.DataGridView2.Rows(count_dg).Cells(1).Value
-            str_variable12 = Form1.DataGridView2.Rows(count_dg).Cells(2).Value
+            str_cell0 = Form1.DataGridView2.Rows(count_dg).Cells(0).Value
+            str_cell1 = Form1.DataGridView2.Rows(count_dg).Cells(1).Value
+            str_cell2 = Form1.DataGridView2.Rows(count_dg).Cells(2).Value
 
             e.Graphics.DrawString("Tipo Garanzia:", font_textCont1Head, Brushes.Black, 50, y_position)
-            e.Graphics.DrawString(str_variable10, font_textCont1, Brushes.Black, 50 + 115, y_position)
+            e.Graphics.DrawString(str_cell0, font_textCont1, Brushes.Black, 50 + 115, y_position)
             e.Graphics.DrawString("Massimale:", font_textCont1Head, Brushes.Black, 50, y_position + 20)
-            e.Graphics.DrawString(str_variable11, font_textCont1, Brushes.Black, 50 + 85, y_position + 20)
+            e.Graphics.DrawString(str_cell1, font_textCont1, Brushes.Black, 50 + 85, y_position + 20)
             e.Graphics.DrawString("Franchigia:", font_textCont1Head, Brushes.Black, 50, y_position + 40)
-            e.Graphics.DrawString(str_variable12, font_textCont1, Brushes.Black, 50 + 85, y_position + 40)
+            e.Graphics.DrawString(str_cell2, font_textCont1, Brushes.Black, 50 + 85, y_position + 40)
             ' Each coverage uses three 20-unit lines plus a 10-unit gap. For example, two
             ' coverages move y from 470 to 610.
             y_position += 70
@@ -207,19 +207,19 @@ Public Class Form3
         y_position += 60
 
         While count_dg < Form1.DataGridView3.RowCount - 1
-            str_variable10 = Form1.DataGridView3.Rows(count_dg).Cells(0).Value
-            str_variable11 = Form1.DataGridView3.Rows(count_dg).Cells(1).Value
+            str_cell0 = Form1.DataGridView3.Rows(count_dg).Cells(0).Value
+            str_cell1 = Form1.DataGridView3.Rows(count_dg).Cells(1).Value
 
             e.Graphics.DrawString("Compagnia:", font_textCont1Head, Brushes.Black, 50, y_position)
-            e.Graphics.DrawString(str_variable10, font_textCont1, Brushes.Black, 50 + 90, y_position)
+            e.Graphics.DrawString(str_cell0, font_textCont1, Brushes.Black, 50 + 90, y_position)
             e.Graphics.DrawString("Premio:", font_textCont1Head, Brushes.Black, 50, y_position + 20)
-            e.Graphics.DrawString(str_variable11, font_textCont1, Brushes.Black, 50 + 60, y_position + 20)
+            e.Graphics.DrawString(str_cell1, font_textCont1, Brushes.Black, 50 + 60, y_position + 20)
             ' Each insurer uses two 20-unit lines plus a 10-unit gap.
             y_position += 50
             count_dg += 1
         End While
 
-        font_textCondName.Dispose() : font_textHead1.Dispose() : font_textHead2.Dispose()
+        font_textTitle.Dispose() : font_textHead1.Dispose() : font_textHead2.Dispose()
         font_textHeadCont1.Dispose() : font_textCont1.Dispose() : font_textCont1Head.Dispose()
     End Sub
 
