@@ -164,8 +164,8 @@ Public Class Form3
         ' Starts 20 units below the last intro line at 450, keeping the same line spacing.
         Dim y_position As Integer = 470
         Dim count_dg As Integer = 0
-        ' The last grid row is never printed. This matches 245, which treats a RowCount of 1 as no
-        ' insurers.
+        ' The last grid row is never printed. This matches the insurer message below, which treats a
+        ' RowCount of 1 as no insurers.
         While count_dg < Form1.DataGridView2.RowCount - 1
             str_cell0 = Form1.DataGridView2.Rows(count_dg).Cells(0).Value
             str_cell1 = Form1.DataGridView2.Rows(count_dg).Cells(1).Value
